@@ -40,6 +40,9 @@ Public Class OBX
     End Sub
 
     Private Sub OBX_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Mono raises Load again when Show In Taskbar recreates the window; reading the settings
+        ' again would undo the change and close the key under the outer load.
+        If RecreatingHandle Then Exit Sub
         Try
             ' IsKey opens the key for writing, so a key that exists but is not writable also
             ' counts as missing. CreateSubKey then just opens the existing key.
