@@ -252,15 +252,14 @@ Public Class OBX
                 IO.File.Copy(tRSource.Text & "\" & FileName, tODir.Text & FileName, True)
             End If
 
-            ' These two branches test only the backup file and the checkbox. With Toolbar or
-            ' Sessions ticked, every file restored in this pass is also written into that
+            ' With Toolbar or Sessions ticked, that option's own file is also written into its
             ' subfolder. A missing subfolder raises an error that is shown in the message box
             ' below.
-            If IO.File.Exists(tRSource.Text & "\" & FileName) And cRToolbar.Checked Then
+            If IO.File.Exists(tRSource.Text & "\" & FileName) And cRToolbar.Checked And FileName = "standard_toolbar (1).ini" Then
                 IO.File.Copy(tRSource.Text & "\" & FileName, tODir.Text & "toolbar\" & FileName, True)
             End If
 
-            If IO.File.Exists(tRSource.Text & "\" & FileName) And cRSessions.Checked Then
+            If IO.File.Exists(tRSource.Text & "\" & FileName) And cRSessions.Checked And FileName = "opera.win" Then
                 IO.File.Copy(tRSource.Text & "\" & FileName, tODir.Text & "sessions\" & FileName, True)
             End If
 

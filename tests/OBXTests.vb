@@ -148,7 +148,7 @@ Public Class OBXTests
     <Fact>
     Public Sub RestoreCopiesIntoTheProfileAndItsTickedSubfolders()
         Folder(Profile & "/toolbar")
-        Dim source = Folder(Root & "/backup", "opera6.adr", "standard_toolbar (1).ini")
+        Dim source = Folder(Root & "/backup", "opera6.adr", "standard_toolbar (1).ini", "opera.win")
         Dim f = Open("RestorePath", source, "rCurUsr", "True")
         f.TC.SelectedTab = f.tRestore
         f.cRToolbar.Checked = True
@@ -157,7 +157,7 @@ Public Class OBXTests
         Assert.Contains("OBX - Restore", Boxes(AddressOf f.bRestore.PerformClick))
         Assert.Equal("opera6.adr", IO.File.ReadAllText(Profile & "/opera6.adr"))
         Assert.True(IO.File.Exists(Profile & "/toolbar/standard_toolbar (1).ini"))
-        Assert.True(IO.File.Exists(Profile & "/toolbar/opera6.adr"))
+        Assert.False(IO.File.Exists(Profile & "/toolbar/opera6.adr"))
         Assert.False(IO.File.Exists(Profile & "/notes.adr"))
         Assert.Equal("Restore is Done...", f.lRSB.Text)
     End Sub
