@@ -653,16 +653,21 @@ Finish:
             With OFD
                 .CheckPathExists = True
                 .CheckFileExists = True
-                .InitialDirectory = 39
+                .InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyPictures)
                 .Title = "Change Background ..."
                 .ShowDialog()
                 ' After a cancel, FileName keeps the last chosen file, so an earlier choice is
                 ' loaded again. Only a dialog never confirmed yields an empty name.
                 tPDir.Text = .FileName
                 If tPDir.Text = "" Then Exit Sub
+                Dim OldBG() As Image = {tBackup.BackgroundImage, tRestore.BackgroundImage, tPreferences.BackgroundImage}
                 tBackup.BackgroundImage = Image.FromFile(tPDir.Text)
                 tRestore.BackgroundImage = Image.FromFile(tPDir.Text)
                 tPreferences.BackgroundImage = Image.FromFile(tPDir.Text)
+                ' The replaced images are released, so they no longer hold their files.
+                For Each Img As Image In OldBG
+                    If Not Img Is Nothing Then Img.Dispose()
+                Next
             End With
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "OBX - Background")
