@@ -252,14 +252,14 @@ Public Class OBX
                 IO.File.Copy(tRSource.Text & "\" & FileName, tODir.Text & FileName, True)
             End If
 
-            ' With Toolbar or Sessions ticked, that option's own file is also written into its
-            ' subfolder. A missing subfolder raises an error that is shown in the message box
+            ' The Toolbar and Sessions files, which come here only when ticked, are also written
+            ' into their subfolders. A missing subfolder raises an error that is shown in the message box
             ' below.
-            If IO.File.Exists(tRSource.Text & "\" & FileName) And cRToolbar.Checked And FileName = "standard_toolbar (1).ini" Then
+            If IO.File.Exists(tRSource.Text & "\" & FileName) And FileName = "standard_toolbar (1).ini" Then
                 IO.File.Copy(tRSource.Text & "\" & FileName, tODir.Text & "toolbar\" & FileName, True)
             End If
 
-            If IO.File.Exists(tRSource.Text & "\" & FileName) And cRSessions.Checked And FileName = "opera.win" Then
+            If IO.File.Exists(tRSource.Text & "\" & FileName) And FileName = "opera.win" Then
                 IO.File.Copy(tRSource.Text & "\" & FileName, tODir.Text & "sessions\" & FileName, True)
             End If
 
@@ -666,7 +666,7 @@ Finish:
                 tPreferences.BackgroundImage = Image.FromFile(tPDir.Text)
                 ' The replaced images are released, so they no longer hold their files.
                 For Each Img As Image In OldBG
-                    If Not Img Is Nothing Then Img.Dispose()
+                    Img.Dispose()
                 Next
             End With
         Catch ex As Exception
