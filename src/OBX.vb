@@ -541,7 +541,7 @@ Finish:
         End If
     End Sub
 
-    Private Sub tRSorce_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tRSource.TextChanged
+    Private Sub tRSource_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tRSource.TextChanged
         CheckDest()
     End Sub
 
