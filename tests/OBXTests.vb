@@ -3,7 +3,7 @@ Imports System.Runtime.InteropServices
 Imports Microsoft.Win32
 
 ''' <summary>
-''' One test a job of the OBX window, on the form as Main builds it, in the run's own HOME (so its own
+''' Tests of what the OBX window does, on the form as Main builds it, in the run's own HOME (so its own
 ''' registry), with folders made under Root and the profile radios pointed there through APPDATA and
 ''' PROGRAMFILES. The paths keep the program's backslashes; MONO_IOMAP=all maps them.
 ''' </summary>
