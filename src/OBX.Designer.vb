@@ -50,7 +50,7 @@ Partial Class OBX
         Me.cRNotes = New System.Windows.Forms.CheckBox
         Me.cRContacts = New System.Windows.Forms.CheckBox
         Me.cRSessions = New System.Windows.Forms.CheckBox
-        Me.gRDestination = New System.Windows.Forms.GroupBox
+        Me.gRSource = New System.Windows.Forms.GroupBox
         Me.bRBrowse = New System.Windows.Forms.Button
         Me.tRSource = New System.Windows.Forms.TextBox
         Me.pRFlag = New System.Windows.Forms.PictureBox
@@ -97,7 +97,7 @@ Partial Class OBX
         Me.tRestore.SuspendLayout()
         Me.gRSB.SuspendLayout()
         Me.gROptions.SuspendLayout()
-        Me.gRDestination.SuspendLayout()
+        Me.gRSource.SuspendLayout()
         Me.tBackup.SuspendLayout()
         Me.gBSB.SuspendLayout()
         Me.gBOptions.SuspendLayout()
@@ -139,7 +139,7 @@ Partial Class OBX
         Me.tRestore.Controls.Add(Me.gRSB)
         Me.tRestore.Controls.Add(Me.bRestore)
         Me.tRestore.Controls.Add(Me.gROptions)
-        Me.tRestore.Controls.Add(Me.gRDestination)
+        Me.tRestore.Controls.Add(Me.gRSource)
         Me.tRestore.Controls.Add(Me.pRFlag)
         Me.tRestore.Location = New System.Drawing.Point(4, 22)
         Me.tRestore.Name = "tRestore"
@@ -317,18 +317,18 @@ Partial Class OBX
         Me.cRSessions.TabIndex = 5
         Me.cRSessions.Text = "Sessions"
         '
-        'gRDestination
+        'gRSource
         '
-        Me.gRDestination.BackColor = System.Drawing.Color.Transparent
-        Me.gRDestination.Controls.Add(Me.bRBrowse)
-        Me.gRDestination.Controls.Add(Me.tRSource)
-        Me.gRDestination.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.gRDestination.Location = New System.Drawing.Point(8, 4)
-        Me.gRDestination.Name = "gRDestination"
-        Me.gRDestination.Size = New System.Drawing.Size(240, 48)
-        Me.gRDestination.TabIndex = 20
-        Me.gRDestination.TabStop = False
-        Me.gRDestination.Text = "Source:"
+        Me.gRSource.BackColor = System.Drawing.Color.Transparent
+        Me.gRSource.Controls.Add(Me.bRBrowse)
+        Me.gRSource.Controls.Add(Me.tRSource)
+        Me.gRSource.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.gRSource.Location = New System.Drawing.Point(8, 4)
+        Me.gRSource.Name = "gRSource"
+        Me.gRSource.Size = New System.Drawing.Size(240, 48)
+        Me.gRSource.TabIndex = 20
+        Me.gRSource.TabStop = False
+        Me.gRSource.Text = "Source:"
         '
         'bRBrowse
         '
@@ -759,7 +759,7 @@ Partial Class OBX
         Me.tRestore.ResumeLayout(False)
         Me.gRSB.ResumeLayout(False)
         Me.gROptions.ResumeLayout(False)
-        Me.gRDestination.ResumeLayout(False)
+        Me.gRSource.ResumeLayout(False)
         Me.tBackup.ResumeLayout(False)
         Me.gBSB.ResumeLayout(False)
         Me.gBOptions.ResumeLayout(False)
@@ -798,7 +798,7 @@ Partial Class OBX
     Friend WithEvents gRSB As System.Windows.Forms.GroupBox
     Friend WithEvents lRSB As System.Windows.Forms.Label
     Friend WithEvents gROptions As System.Windows.Forms.GroupBox
-    Friend WithEvents gRDestination As System.Windows.Forms.GroupBox
+    Friend WithEvents gRSource As System.Windows.Forms.GroupBox
     Friend WithEvents bRBrowse As System.Windows.Forms.Button
     Friend WithEvents bRAll As System.Windows.Forms.Button
     Friend WithEvents bRestore As System.Windows.Forms.Button
