@@ -275,9 +275,14 @@ Public Class OBX
     Private Function SetBG()
         Try
             If tPDir.Text = "" Then GoTo Finish
+            Dim OldBG() As Image = {tBackup.BackgroundImage, tRestore.BackgroundImage, tPreferences.BackgroundImage}
             tBackup.BackgroundImage = Image.FromFile(tPDir.Text)
             tRestore.BackgroundImage = Image.FromFile(tPDir.Text)
             tPreferences.BackgroundImage = Image.FromFile(tPDir.Text)
+            ' The replaced images are released, so they no longer hold their files.
+            For Each Img As Image In OldBG
+                Img.Dispose()
+            Next
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "OBX - Background")
         End Try
@@ -659,15 +664,7 @@ Finish:
                 ' After a cancel, FileName keeps the last chosen file, so an earlier choice is
                 ' loaded again. Only a dialog never confirmed yields an empty name.
                 tPDir.Text = .FileName
-                If tPDir.Text = "" Then Exit Sub
-                Dim OldBG() As Image = {tBackup.BackgroundImage, tRestore.BackgroundImage, tPreferences.BackgroundImage}
-                tBackup.BackgroundImage = Image.FromFile(tPDir.Text)
-                tRestore.BackgroundImage = Image.FromFile(tPDir.Text)
-                tPreferences.BackgroundImage = Image.FromFile(tPDir.Text)
-                ' The replaced images are released, so they no longer hold their files.
-                For Each Img As Image In OldBG
-                    Img.Dispose()
-                Next
+                Me.SetBG()
             End With
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "OBX - Background")
