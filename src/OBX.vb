@@ -253,8 +253,8 @@ Public Class OBX
             End If
 
             ' The Toolbar and Sessions files, which come here only when ticked, are also written
-            ' into their subfolders. A missing subfolder raises an error that is shown in the message box
-            ' below.
+            ' into their subfolders. A missing subfolder raises an error that is shown in the
+            ' message box below.
             If IO.File.Exists(tRSource.Text & "\" & FileName) And FileName = "standard_toolbar (1).ini" Then
                 IO.File.Copy(tRSource.Text & "\" & FileName, tODir.Text & "toolbar\" & FileName, True)
             End If
